@@ -17,7 +17,7 @@ Namespace My
         
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.UAnnotator.Annotator
+            Me.MainForm = Global.UAnnotator.Form1
         End Sub
     End Class
 End Namespace
