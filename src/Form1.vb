@@ -65,6 +65,8 @@ Public Class Form1
             ' totalLines is the last index, not the count. The count shown is totalLines + 1.
             totalLines = sentence.Length - 1
 
+            sentenceNo = 0
+            ReserUndoBuffer()
             TSentence.Text = sentence(0)
             TSentenceNo.Text = 1            'Sentence number
             TTotalSentence.Text = (totalLines + 1) & " کا"
@@ -107,6 +109,7 @@ Public Class Form1
                 ' The length of the first word equals the index of the first space. For "abc def"
                 ' both are 3.
                 lastCursorPos = TSentence.SelectionLength 'This will always be at Space
+                FindMemory(lastCursorPos)
             End If
 
             'Update the memory by reading the file
@@ -190,9 +193,11 @@ Public Class Form1
 
             'Check for range of the sentences
             If no <= totalLines + 1 And no > 0 Then
+                sentence(sentenceNo) = TSentence.Text
                 ' The box shows 1-based numbers and the array is 0-based.
                 sentenceNo = no - 1
                 TSentence.Text = sentence(sentenceNo)
+                ReserUndoBuffer()
             Else
                 TSentenceNo.Text = sentenceNo + 1
             End If
@@ -401,6 +406,7 @@ Public Class Form1
             'Cursor Position
             TSentence.SelectionStart = uBuffer(undoPointer).lastCursorPos
             lastCursorPos = uBuffer(undoPointer).lastCursorPos
+            FindMemory(lastCursorPos)
             ' The pointer steps back around the ring, from 0 to 10, the reverse of BPos_Click.
             undoPointer = undoPointer - 1
             If undoPointer < 0 Then
