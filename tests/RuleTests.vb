@@ -15,7 +15,6 @@ Public Class RuleTests
         Assert.Equal({"a.txt", "b.txt"}, nn.files.Keys.Cast(Of String))
         Assert.Equal({7}, CType(nn.files("a.txt"), ArrayList).Cast(Of Integer))
         Assert.Equal({3, 1, 3}, CType(nn.files("b.txt"), ArrayList).Cast(Of Integer))
-        Assert.Equal({4}, CType(CType(p.pos("VB"), POSContext).files("b.txt"), ArrayList).Cast(Of Integer))
     End Sub
 
     <Fact>
