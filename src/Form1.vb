@@ -133,7 +133,7 @@ Public Class Form1
             sentence(sentenceNo) = TSentence.Text
 
             'increae the sentence no by 1 
-            Dim lSentenceNo As Integer = CInt(TSentenceNo.Text)
+            Dim lSentenceNo As Integer = sentenceNo + 1
             lSentenceNo = lSentenceNo + 1
             TSentenceNo.Text = lSentenceNo
 
@@ -170,7 +170,7 @@ Public Class Form1
             sentence(sentenceNo) = TSentence.Text
 
             'decrease the sentence no by 1 
-            Dim lSentenceNo As Integer = CInt(TSentenceNo.Text)
+            Dim lSentenceNo As Integer = sentenceNo + 1
             lSentenceNo = lSentenceNo - 1
             TSentenceNo.Text = lSentenceNo
 
@@ -182,14 +182,24 @@ Public Class Form1
         Else
             MsgBox("یہ پہلا فقرہ ہے")
         End If
+
+        'Focus and select the first word
+        TSentence.Focus()
+        TSentence.SelectionStart = 0
+        If TSentence.Text.IndexOf(" ") > 0 Then
+            TSentence.SelectionLength = TSentence.Text.IndexOf(" ")
+            lastCursorPos = TSentence.SelectionLength 'This will always be at Space
+            FindMemory(lastCursorPos)
+        End If
     End Sub
 
     Private Sub TSentenceNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TSentenceNo.KeyPress
 
         If e.KeyChar = ChrW(13) Then 'Check when Enter key is pressed
 
-            ' CInt throws on non-numeric text.
-            Dim no As Integer = CInt(TSentenceNo.Text)
+            ' Non-numeric text leaves no at 0, which is out of range.
+            Dim no As Integer
+            Integer.TryParse(TSentenceNo.Text, no)
 
             'Check for range of the sentences
             If no <= totalLines + 1 And no > 0 Then
@@ -198,6 +208,15 @@ Public Class Form1
                 sentenceNo = no - 1
                 TSentence.Text = sentence(sentenceNo)
                 ReserUndoBuffer()
+
+                'Focus and select the first word
+                TSentence.Focus()
+                TSentence.SelectionStart = 0
+                If TSentence.Text.IndexOf(" ") > 0 Then
+                    TSentence.SelectionLength = TSentence.Text.IndexOf(" ")
+                    lastCursorPos = TSentence.SelectionLength 'This will always be at Space
+                    FindMemory(lastCursorPos)
+                End If
             Else
                 TSentenceNo.Text = sentenceNo + 1
             End If
@@ -339,7 +358,7 @@ Public Class Form1
         End If
 
         'Tagging Code
-        If lastCursorPos < TSentence.Text.Length Then
+        If lastCursorPos <= TSentence.Text.Length Then
             'Save the last cursor and UNDO buffer
             undoPointer = undoPointer + 1
             If undoPointer > 10 Then
@@ -361,9 +380,9 @@ Public Class Form1
             'Selection Len
             Do
                 ' This steps past the space. The loop keeps going while the next space is right at
-                ' the cursor, so runs of spaces are skipped. With no further space, IndexOf gives
-                ' -1 and selectionLen turns negative.
-                lastCursorPos = lastCursorPos + 1
+                ' the cursor, so runs of spaces are skipped. At the end of the text the cursor stays
+                ' there. With no further space, IndexOf gives -1 and selectionLen turns negative.
+                lastCursorPos = Math.Min(lastCursorPos + 1, TSentence.Text.Length)
                 selectionLen = TSentence.Text.IndexOf(" ", lastCursorPos) - lastCursorPos
             Loop While selectionLen = 0
             uBuffer(undoPointer).lastSelectionLen = selectionLen
@@ -378,7 +397,7 @@ Public Class Form1
             Else
                 ' With no space left, the selection runs to the end of the text.
                 TSentence.SelectionLength = TSentence.Text.Length - lastCursorPos
-                lastCursorPos = TSentence.Text.Length - 1 'End of string
+                lastCursorPos = TSentence.Text.Length 'End of string
             End If
 
             '-----------------------------------------------------------------
@@ -421,7 +440,7 @@ Public Class Form1
             ' steps forward in the text and Right steps back.
             lastCursorPos = TSentence.SelectionStart + 1
         ElseIf e.KeyCode = Keys.Right Then
-            lastCursorPos = TSentence.SelectionStart - 1
+            lastCursorPos = Math.Max(TSentence.SelectionStart - 1, 0)
         End If
 
         FindMemory(lastCursorPos)
@@ -523,7 +542,7 @@ Public Class Form1
     ''' of its stored tags are shown.
     ''' </summary>
     Public Function FindMemory(ByVal lastCursorPos As Integer) As String
-        If lastCursorPos < TSentence.Text.Length Then
+        If lastCursorPos <= TSentence.Text.Length Then
             Dim sSentence As String
             Dim spaceChar As Integer
 

@@ -41,7 +41,9 @@ Public Class JobTests
             Assert.Equal("bb", f.TSentence.SelectedText)
             f.Controls.OfType(Of ComboBox).Single().SelectedItem = "T23"
             Assert.Equal("aa<T2> bb<T23> cc۔", f.TSentence.Text)
-            Assert.Equal("cc۔", f.TSentence.SelectedText)
+            Assert.Equal({"cc۔", "cc۔"}, {f.TSentence.SelectedText, f.Lword.Text})
+            s.TagButton("T1").PerformClick()
+            Assert.Equal("aa<T2> bb<T23> cc۔<T1>", f.TSentence.Text)
         End Using
     End Sub
 
@@ -69,8 +71,21 @@ Public Class JobTests
             Assert.Equal({"aa<T1> bb.", "1"}, {f.TSentence.Text, f.TSentenceNo.Text})
             Jump(f, "3")
             Assert.Equal("ee<T2> ff.", f.TSentence.Text)
+            f.TSentenceNo.Text = "x"
             f.BPrevious.PerformClick()
             Assert.Equal({"cc dd.", "2"}, {f.TSentence.Text, f.TSentenceNo.Text})
+            s.TagButton("T3").PerformClick()
+            Assert.Equal("cc<T3> dd.", f.TSentence.Text)
+            f.UndoToolStripMenuItem.PerformClick()
+            Jump(f, "x")
+            Assert.Equal("2", f.TSentenceNo.Text)
+            f.TSentenceNo.Text = ""
+            f.BNext.PerformClick()
+            Assert.Equal({"ee<T2> ff.", "3"}, {f.TSentence.Text, f.TSentenceNo.Text})
+            s.ClickAt(9)
+            Jump(f, "2")
+            s.TagButton("T3").PerformClick()
+            Assert.Equal("cc<T3> dd.", f.TSentence.Text)
         End Using
     End Sub
 
@@ -97,6 +112,9 @@ Public Class JobTests
             f.TSentence.SelectionStart = 7
             Session.Raise(f.TSentence, "OnKeyDown", New KeyEventArgs(Keys.Left))
             Assert.Equal({"bb", "T1"}, {f.Lword.Text, f.LPos1.Text})
+            f.TSentence.SelectionStart = 0
+            Session.Raise(f.TSentence, "OnKeyDown", New KeyEventArgs(Keys.Right))
+            Assert.Equal({"", ""}, {f.Lword.Text, f.LPos1.Text})
         End Using
     End Sub
 
@@ -154,7 +172,7 @@ Public Class JobTests
             s.Answer(Session.FileName(b, "Save"))
             f.SaveAsToolStripMenuItem.PerformClick()
             Assert.Equal(b, f.Text)
-            Assert.Equal({"aa<T1> bb<T2>.", "کتاب ہے۔"}, File.ReadAllLines(b, System.Text.Encoding.UTF8))
+            Assert.Equal({"aa<T1> bb.<T2>", "کتاب ہے۔"}, File.ReadAllLines(b, System.Text.Encoding.UTF8))
             f.TSentence.Text = "xx."
             f.BSave.PerformClick()
             Assert.Equal({"xx.", "کتاب ہے۔"}, File.ReadAllLines(b, System.Text.Encoding.UTF8))
