@@ -62,6 +62,8 @@ Public Class Form1
             'Read file 
             FILE_NAME = OpenFileDialog1.FileName
             sentence = IO.File.ReadAllLines(FILE_NAME, System.Text.Encoding.UTF8)
+            ' An empty file is shown as one empty sentence.
+            If sentence.Length = 0 Then ReDim sentence(0)
             ' totalLines is the last index, not the count. The count shown is totalLines + 1.
             totalLines = sentence.Length - 1
 
@@ -266,6 +268,7 @@ Public Class Form1
                     BPos(i).Enabled = False
                 End If
             Next
+            tagSetReader.Close()
 
 
             'Creating a grid of buttons
