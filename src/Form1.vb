@@ -68,7 +68,7 @@ Public Class Form1
             totalLines = sentence.Length - 1
 
             sentenceNo = 0
-            ReserUndoBuffer()
+            ResetUndoBuffer()
             TSentence.Text = sentence(0)
             TSentenceNo.Text = 1            'Sentence number
             TTotalSentence.Text = (totalLines + 1) & " کا"
@@ -144,7 +144,7 @@ Public Class Form1
             TSentence.Text = sentence(sentenceNo)
 
             ' Undo snapshots belong to one sentence, so they are dropped when moving to another.
-            ReserUndoBuffer()
+            ResetUndoBuffer()
         Else
             MsgBox("یہ آخری فقرہ ہے")
         End If
@@ -180,7 +180,7 @@ Public Class Form1
             sentenceNo = sentenceNo - 1
             TSentence.Text = sentence(sentenceNo)
 
-            ReserUndoBuffer()
+            ResetUndoBuffer()
         Else
             MsgBox("یہ پہلا فقرہ ہے")
         End If
@@ -209,7 +209,7 @@ Public Class Form1
                 ' The box shows 1-based numbers and the array is 0-based.
                 sentenceNo = no - 1
                 TSentence.Text = sentence(sentenceNo)
-                ReserUndoBuffer()
+                ResetUndoBuffer()
 
                 'Focus and select the first word
                 TSentence.Focus()
@@ -473,7 +473,7 @@ Public Class Form1
         IO.File.WriteAllLines(FILE_NAME, sentence, System.Text.Encoding.UTF8)
     End Sub
 
-    Private Sub ReserUndoBuffer()
+    Private Sub ResetUndoBuffer()
         'Reset the undo buffer
         For i As Integer = 0 To 10
             uBuffer(i).undoBuffer = ""
