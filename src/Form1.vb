@@ -163,7 +163,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub TPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BPrevious.Click
+    Private Sub BPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BPrevious.Click
 
         'Enable previous button untill first sentence
         If sentenceNo - 1 >= 0 Then
