@@ -348,17 +348,8 @@ Public Class Form1
 #Region "Tagging Code"
 
     Private Sub BPos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim b0 As Object
-        Dim ps As String
-
         ' The sender is either a tag button or CBPos.
-        If TypeOf (sender) Is Button Then
-            b0 = CType(sender, Button)
-            ps = b0.text
-        Else
-            b0 = CType(sender, ComboBox)
-            ps = b0.text
-        End If
+        Dim ps As String = sender.Text
 
         'Tagging Code
         If lastCursorPos <= TSentence.Text.Length Then
@@ -378,7 +369,7 @@ Public Class Form1
             ' The tag is inserted as "<" & ps & ">", so the cursor moves by the tag length plus 2.
             ' For example, with the cursor on the space at 4 in "word next" and tag "NN", the text
             ' becomes "word<NN> next" and the cursor lands on the space at 8.
-            lastCursorPos = lastCursorPos + (b0.Text.Length + 2)
+            lastCursorPos = lastCursorPos + (ps.Length + 2)
 
             'Selection Len
             Do
