@@ -197,7 +197,7 @@ Public Class Form1
 
     Private Sub TSentenceNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TSentenceNo.KeyPress
 
-        If e.KeyChar = ChrW(13) Then 'Check when Enter key is pressed
+        If e.KeyChar = ControlChars.Cr Then 'Check when Enter key is pressed
 
             ' Non-numeric text leaves no at 0, which is out of range.
             Dim no As Integer

@@ -91,7 +91,7 @@ Public Class JobTests
 
     Private Shared Sub Jump(ByVal f As Form1, ByVal no As String)
         f.TSentenceNo.Text = no
-        Session.Raise(f.TSentenceNo, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+        Session.Raise(f.TSentenceNo, "OnKeyPress", New KeyPressEventArgs(ControlChars.Cr))
     End Sub
 
     <Fact>
